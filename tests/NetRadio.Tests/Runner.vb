@@ -1,0 +1,30 @@
+''' <summary>Sets up the files beside the program and drives Form1 the way the program joins it.</summary>
+Module Runner
+
+    Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
+
+    ''' <summary>Writes a res file beside the program, or removes it when given no lines.</summary>
+    Sub WriteRes(name As String, ParamArray lines() As String)
+        Dim path = IO.Path.Combine(Folder, name)
+        If lines.Length = 0 Then File.Delete(path) Else File.WriteAllLines(path, lines)
+    End Sub
+
+    Sub PumpUntil(done As Func(Of Boolean))
+        Dim deadline = Date.Now.AddSeconds(5)
+        Do Until done() OrElse Date.Now > deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>Runs Child.vb's job in a new process and returns what it printed.</summary>
+    Function RunChild(action As String) As String
+        Dim start As New ProcessStartInfo("mono", """" & IO.Path.Combine(Folder, "NetRadio.Tests.exe") & """ " & action) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True}
+        Using child = Process.Start(start)
+            Dim output = child.StandardOutput.ReadToEnd()
+            Assert.True(child.WaitForExit(30000))
+            Return output
+        End Using
+    End Function
+End Module
