@@ -17,6 +17,23 @@ Module Runner
         Loop
     End Sub
 
+    ''' <summary>Does what may show a message box, closes the box and returns its message.</summary>
+    Function MessageShownBy(act As Action) As String
+        Dim message As String = Nothing
+        Using watch As New Timer With {.Interval = 100}
+            AddHandler watch.Tick,
+                Sub()
+                    Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                    If box Is Nothing Then Return
+                    message = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                    box.Close()
+                End Sub
+            watch.Start()
+            act()
+        End Using
+        Return message
+    End Function
+
     ''' <summary>Runs Child.vb's job in a new process and returns what it printed.</summary>
     Function RunChild(action As String) As String
         Dim start As New ProcessStartInfo("mono", """" & IO.Path.Combine(Folder, "NetRadio.Tests.exe") & """ " & action) With {

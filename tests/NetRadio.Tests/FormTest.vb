@@ -1,0 +1,26 @@
+''' <summary>A test of Form1, created and shown as My.Forms does, which runs Form1_Load.</summary>
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected form As Form1
+
+    Protected Sub Open()
+        form = New Form1()
+        form.Show()
+        Application.DoEvents()
+    End Sub
+
+    Protected Function Box() As ComboBox
+        Return CType(form.Controls("ComboBox1"), ComboBox)
+    End Function
+
+    Protected Function Player() As AxWMPLib.AxWindowsMediaPlayer
+        Return CType(form.Controls("AxWindowsMediaPlayer1"), AxWMPLib.AxWindowsMediaPlayer)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If form Is Nothing Then Return
+        form._trayIcon.Visible = False
+        form.Dispose()
+    End Sub
+End Class
