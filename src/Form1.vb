@@ -21,6 +21,11 @@ Public Class Form1
     ''' then see only empty slot 0.
     ''' </summary>
     Dim stationnumber As Integer
+    ''' <summary>
+    ''' Set by the first Form1_Load. Under Mono, Load comes again each time ShowInTaskbar makes the
+    ''' window anew; the files are read only at start.
+    ''' </summary>
+    Private loaded As Boolean
 
     Private ctxtMenu As ContextMenu
     Private WithEvents menuItem1 As MenuItem
@@ -126,6 +131,8 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If loaded Then Exit Sub
+        loaded = True
 
         Dim text As String
         Dim index As Integer
@@ -273,9 +280,9 @@ Public Class Form1
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        Me.WindowState = FormWindowState.Minimized
         ' Hidden from the taskbar; double-clicking the tray icon brings it back.
         Me.ShowInTaskbar = False
+        Me.WindowState = FormWindowState.Minimized
 
     End Sub
 
