@@ -4,6 +4,12 @@ Public MustInherit Class FormTest
 
     Protected form As Form1
 
+    Protected Shared Sub WriteThreeStations()
+        WriteRes("stations.res", "Stations", "name, then URL",
+                 "Alpha FM", "http://alpha.example.org/live", "Beta FM", "http://beta.example.org/live",
+                 "Gamma FM", "http://gamma.example.org/live")
+    End Sub
+
     Protected Sub Open()
         form = New Form1()
         form.Show()

@@ -1,12 +1,6 @@
 Public Class StationTests
     Inherits FormTest
 
-    Private Shared Sub WriteThreeStations()
-        WriteRes("stations.res", "Stations", "name, then URL",
-                 "Alpha FM", "http://alpha.example.org/live", "Beta FM", "http://beta.example.org/live",
-                 "Gamma FM", "http://gamma.example.org/live")
-    End Sub
-
     <Fact>
     Public Sub StationBoxShowsTheStationsOfStationsRes()
         WriteThreeStations()
