@@ -1,7 +1,5 @@
 ' A plain stand-in for the Windows Media Player ActiveX control, which needs COM and can't be had
 ' here. It holds only the members NetRadio uses, shows the URL it is given and plays no sound.
-Imports System.ComponentModel
-Imports System.Windows.Forms
 
 Public Class AxWindowsMediaPlayer
     Inherits Label
