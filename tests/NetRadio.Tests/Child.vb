@@ -24,8 +24,7 @@ Module Child
             Case "close"
                 CType(form.Controls("Button1"), Button).PerformClick()
             Case "exit"
-                CType(form.Controls("Button3"), Button).PerformClick()
-                Runner.PumpUntil(Function() form.WindowState = FormWindowState.Minimized)
+                Minimize(form)
                 form._trayIcon.ContextMenu.MenuItems(1).PerformClick()
         End Select
     End Sub

@@ -17,6 +17,12 @@ Module Runner
         Loop
     End Sub
 
+    ''' <summary>Clicks the minimize button and waits for the window manager to minimize the window.</summary>
+    Sub Minimize(form As Form1)
+        CType(form.Controls("Button3"), Button).PerformClick()
+        PumpUntil(Function() form.WindowState = FormWindowState.Minimized)
+    End Sub
+
     ''' <summary>Does what may show a message box, closes the box and returns its message.</summary>
     Function MessageShownBy(act As Action) As String
         Dim message As String = Nothing

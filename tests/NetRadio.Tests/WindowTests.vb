@@ -7,11 +7,6 @@ Public Class WindowTests
         Open()
     End Sub
 
-    Private Sub Minimize()
-        CType(form.Controls("Button3"), Button).PerformClick()
-        PumpUntil(Function() form.WindowState = FormWindowState.Minimized)
-    End Sub
-
     Private Shared Sub Drag(target As Control, button As MouseButtons)
         Raise(target, "OnMouseDown", New MouseEventArgs(button, 1, 10, 10, 0))
         Raise(target, "OnMouseMove", New MouseEventArgs(button, 0, 15, 17, 0))
@@ -36,7 +31,7 @@ Public Class WindowTests
     <Fact>
     Public Sub MinimizeButtonSendsTheWindowToTheTray()
         Box().SelectedIndex = 2
-        Minimize()
+        Minimize(form)
         Assert.Equal(FormWindowState.Minimized, form.WindowState)
         Assert.False(form.ShowInTaskbar)
         Assert.True(form._trayIcon.Visible)
@@ -47,7 +42,7 @@ Public Class WindowTests
     <Fact>
     Public Sub DoubleClickOnTheTrayIconRestoresTheWindow()
         form.Location = New Point(200, 150)
-        Minimize()
+        Minimize(form)
         Raise(form._trayIcon, "OnDoubleClick", EventArgs.Empty)
         PumpUntil(Function() form.WindowState = FormWindowState.Normal)
         Assert.Equal(FormWindowState.Normal, form.WindowState)
@@ -57,7 +52,7 @@ Public Class WindowTests
 
     <Fact>
     Public Sub AboutItemShowsTheAboutBoxAgainAfterOk()
-        Minimize()
+        Minimize(form)
         Dim about = form._trayIcon.ContextMenu.MenuItems(0)
         Assert.Equal("About NetRadio", about.Text)
         about.PerformClick()
