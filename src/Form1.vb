@@ -37,7 +37,7 @@ Public Class Form1
         MyBase.New()
         InitializeComponent()
 
-        Me.components = New System.ComponentModel.Container()
+        If Me.components Is Nothing Then Me.components = New System.ComponentModel.Container()
         ctxtMenu = New ContextMenu()
         menuItem1 = New MenuItem()
         menuItem2 = New MenuItem()
@@ -56,8 +56,8 @@ Public Class Form1
         Else
             _trayIcon.Visible = False
         End If
-        ' NotifyIcon text is limited to 63 characters, so station names must stay short.
-        _trayIcon.Text = "Net Radio: " + ComboBox1.Text
+        ' NotifyIcon text is limited to 63 characters, so a longer text is cut there.
+        _trayIcon.Text = Strings.Left("Net Radio: " + ComboBox1.Text, 63)
         _trayIcon.ContextMenu = ctxtMenu
         MyBase.OnResize(e)
     End Sub
@@ -122,6 +122,7 @@ Public Class Form1
             sw.WriteLine(Me.ShowInTaskbar)
             sw.Close()
         Catch ex As IOException
+        Catch ex As UnauthorizedAccessException
         End Try
     End Sub
 
@@ -177,7 +178,7 @@ Public Class Form1
 
             text = sw.ReadLine()
 
-            Do Until sw.EndOfStream = True
+            Do Until sw.EndOfStream = True Or index > 500
                 stationname = sw.ReadLine()
                 stationurl = sw.ReadLine()
                 radio(index, 0) = stationname

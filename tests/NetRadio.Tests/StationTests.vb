@@ -37,6 +37,19 @@ Public Class StationTests
     End Sub
 
     <Fact>
+    Public Sub SavingWhereLocationResCantBeWrittenDoesNotCrash()
+        WriteThreeStations()
+        WriteRes("location.res")
+        Open()
+        Dim locked = Directory.CreateDirectory(Path.Combine(Folder, "location.res"))
+        Try
+            form.GetType().GetMethod("save_state", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, Nothing)
+        Finally
+            locked.Delete()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub StartRestoresTheLastSession()
         WriteThreeStations()
         WriteRes("location.res", "120", "90", "Beta FM", "30", "True")
