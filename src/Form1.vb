@@ -178,7 +178,7 @@ Public Class Form1
 
             text = sw.ReadLine()
 
-            Do Until sw.EndOfStream = True Or index > 500
+            Do Until sw.EndOfStream = True Or index > UBound(radio)
                 stationname = sw.ReadLine()
                 stationurl = sw.ReadLine()
                 radio(index, 0) = stationname
