@@ -16,6 +16,11 @@ Public MustInherit Class FormTest
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Calls a method that the form or control keeps private, as the window system would.</summary>
+    Protected Shared Sub CallPrivate(target As Object, method As String, ParamArray args() As Object)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
     Protected Function Box() As ComboBox
         Return CType(form.Controls("ComboBox1"), ComboBox)
     End Function

@@ -45,9 +45,8 @@ Module Runner
         Dim start As New ProcessStartInfo("mono", """" & IO.Path.Combine(Folder, "NetRadio.Tests.exe") & """ " & action) With {
             .UseShellExecute = False, .RedirectStandardOutput = True}
         Using child = Process.Start(start)
-            Dim output = child.StandardOutput.ReadToEnd()
             Assert.True(child.WaitForExit(30000))
-            Return output
+            Return child.StandardOutput.ReadToEnd()
         End Using
     End Function
 End Module

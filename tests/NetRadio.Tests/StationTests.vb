@@ -43,7 +43,7 @@ Public Class StationTests
         Open()
         Dim locked = Directory.CreateDirectory(Path.Combine(Folder, "location.res"))
         Try
-            form.GetType().GetMethod("save_state", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, Nothing)
+            CallPrivate(form, "save_state")
         Finally
             locked.Delete()
         End Try

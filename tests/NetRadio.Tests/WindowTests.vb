@@ -8,12 +8,8 @@ Public Class WindowTests
     End Sub
 
     Private Shared Sub Drag(target As Control, button As MouseButtons)
-        Raise(target, "OnMouseDown", New MouseEventArgs(button, 1, 10, 10, 0))
-        Raise(target, "OnMouseMove", New MouseEventArgs(button, 0, 15, 17, 0))
-    End Sub
-
-    Private Shared Sub Raise(target As Object, handler As String, e As EventArgs)
-        target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+        CallPrivate(target, "OnMouseDown", New MouseEventArgs(button, 1, 10, 10, 0))
+        CallPrivate(target, "OnMouseMove", New MouseEventArgs(button, 0, 15, 17, 0))
     End Sub
 
     <Fact>
@@ -43,7 +39,7 @@ Public Class WindowTests
     Public Sub DoubleClickOnTheTrayIconRestoresTheWindow()
         form.Location = New Point(200, 150)
         Minimize(form)
-        Raise(form._trayIcon, "OnDoubleClick", EventArgs.Empty)
+        CallPrivate(form._trayIcon, "OnDoubleClick", EventArgs.Empty)
         PumpUntil(Function() form.WindowState = FormWindowState.Normal)
         Assert.Equal(FormWindowState.Normal, form.WindowState)
         Assert.True(form.ShowInTaskbar)
