@@ -115,8 +115,8 @@ Public Class Form1
         Dim location_path As String = My.Application.Info.DirectoryPath & "\location.res"
         Try
             Dim sw As New StreamWriter(location_path)
-            sw.WriteLine(CStr(Me.Left))
-            sw.WriteLine(CStr(Me.Top))
+            sw.WriteLine(Me.Left)
+            sw.WriteLine(Me.Top)
             sw.WriteLine(ComboBox1.Text)
             sw.WriteLine(AxWindowsMediaPlayer1.settings.volume)
             sw.WriteLine(Me.ShowInTaskbar)
@@ -135,7 +135,6 @@ Public Class Form1
         If loaded Then Exit Sub
         loaded = True
 
-        Dim text As String
         Dim index As Integer
         Dim stationname As String
         Dim stationurl As String
@@ -145,18 +144,14 @@ Public Class Form1
 
 
         Dim location_path As String = My.Application.Info.DirectoryPath & "\location.res"
-        Dim cookie As String
         Dim lastradio As String = ""
         Dim volum As String = ""
         Dim lasttaskbar As String = ""
-        lasttaskbar = ""
         Try
             Dim sw As New StreamReader(location_path)
-            cookie = sw.ReadLine()
             ' The first two lines must be integers; only IOException is caught here.
-            Me.Left = CInt(cookie)
-            cookie = sw.ReadLine()
-            Me.Top = CInt(cookie)
+            Me.Left = CInt(sw.ReadLine())
+            Me.Top = CInt(sw.ReadLine())
             lastradio = sw.ReadLine()
             volum = sw.ReadLine()
             lasttaskbar = sw.ReadLine()
@@ -174,11 +169,11 @@ Public Class Form1
             Dim sw As New StreamReader(radio_path)
             ' The first two lines of stations.res are skipped as a header; after them, each
             ' station is a name line followed by a URL line.
-            text = sw.ReadLine()
+            sw.ReadLine()
 
-            text = sw.ReadLine()
+            sw.ReadLine()
 
-            Do Until sw.EndOfStream = True Or index > UBound(radio)
+            Do Until sw.EndOfStream Or index > UBound(radio)
                 stationname = sw.ReadLine()
                 stationurl = sw.ReadLine()
                 radio(index, 0) = stationname
@@ -200,7 +195,7 @@ Public Class Form1
             stationnumber = index - 1
         Catch ex As IOException
         End Try
-        Button1.Focus.Equals(1)
+        Button1.Focus()
 
 
         For index = 0 To stationnumber
