@@ -262,17 +262,14 @@ Public Class Form1
 
     End Sub
 
-    Private Function DragWindow(ByVal Button As Integer, ByVal X As Single, ByVal Y As Single) As Object
+    Private Sub DragWindow(ByVal Button As Integer, ByVal X As Single, ByVal Y As Single)
 
         If Button = MouseButtons.Left Then
             Left = CInt(Left + X)
             Top = CInt(Top + Y)
-        Else
-            Left = Left
-            Top = Top
         End If
 
-    End Function
+    End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
