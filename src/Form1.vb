@@ -10,7 +10,7 @@ Public Class Form1
 
     Private CurrY As Single
     Private CurrX As Single
-    Private ok As Boolean
+    Private dragging As Boolean
 
     ''' <summary>
     ''' Holds at most 501 stations; column 0 is the name shown in the list, column 1 its stream URL.
@@ -28,8 +28,8 @@ Public Class Form1
     Private loaded As Boolean
 
     Private ctxtMenu As ContextMenu
-    Private WithEvents menuItem1 As MenuItem
-    Private WithEvents menuItem2 As MenuItem
+    Private WithEvents aboutMenuItem As MenuItem
+    Private WithEvents exitMenuItem As MenuItem
 
 
     Public Sub New()
@@ -39,13 +39,13 @@ Public Class Form1
 
         If Me.components Is Nothing Then Me.components = New System.ComponentModel.Container()
         ctxtMenu = New ContextMenu()
-        menuItem1 = New MenuItem()
-        menuItem2 = New MenuItem()
-        ctxtMenu.MenuItems.AddRange(New MenuItem() {menuItem1, menuItem2})
-        menuItem1.Index = 0
-        menuItem1.Text = "About NetRadio"
-        menuItem2.Index = 1
-        menuItem2.Text = "Exit"
+        aboutMenuItem = New MenuItem()
+        exitMenuItem = New MenuItem()
+        ctxtMenu.MenuItems.AddRange(New MenuItem() {aboutMenuItem, exitMenuItem})
+        aboutMenuItem.Index = 0
+        aboutMenuItem.Text = "About NetRadio"
+        exitMenuItem.Index = 1
+        exitMenuItem.Text = "Exit"
 
     End Sub
 
@@ -62,7 +62,7 @@ Public Class Form1
         MyBase.OnResize(e)
     End Sub
 
-    Private Sub menuItem2_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles menuItem2.Click
+    Private Sub exitMenuItem_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles exitMenuItem.Click
         ' Restore the window first so the saved Left and Top are the normal position, not the
         ' minimized one.
         Me.WindowState = FormWindowState.Normal
@@ -71,12 +71,12 @@ Public Class Form1
     End Sub
 
 
-    Private Sub menuItem1_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles menuItem1.Click
+    Private Sub aboutMenuItem_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles aboutMenuItem.Click
         Form2.Show()
     End Sub
 
 
-    Private Sub ti_DoubleClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles _trayIcon.DoubleClick
+    Private Sub _trayIcon_DoubleClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles _trayIcon.DoubleClick
         If (Me.WindowState = FormWindowState.Minimized) Then
             Me.WindowState = FormWindowState.Normal
             Me.ShowInTaskbar = True
@@ -145,7 +145,7 @@ Public Class Form1
 
         Dim location_path As String = My.Application.Info.DirectoryPath & "\location.res"
         Dim lastradio As String = ""
-        Dim volum As String = ""
+        Dim lastvolume As String = ""
         Dim lasttaskbar As String = ""
         Try
             Dim sw As New StreamReader(location_path)
@@ -153,7 +153,7 @@ Public Class Form1
             Me.Left = CInt(sw.ReadLine())
             Me.Top = CInt(sw.ReadLine())
             lastradio = sw.ReadLine()
-            volum = sw.ReadLine()
+            lastvolume = sw.ReadLine()
             lasttaskbar = sw.ReadLine()
 
             sw.Close()
@@ -206,8 +206,8 @@ Public Class Form1
 
         Next
         ' An empty or missing volume line keeps the player's own default.
-        If IsNumeric(volum) Then
-            AxWindowsMediaPlayer1.settings.volume = CInt(volum)
+        If IsNumeric(lastvolume) Then
+            AxWindowsMediaPlayer1.settings.volume = CInt(lastvolume)
         End If
 
     End Sub
@@ -216,22 +216,22 @@ Public Class Form1
     Private Sub form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
 
         ' Keep the grab point from the first press only.
-        If Not ok Then
+        If Not dragging Then
             CurrX = e.X
             CurrY = e.Y
         End If
-        ok = True
+        dragging = True
 
     End Sub
 
     Private Sub form1_Mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
-        ok = False
+        dragging = False
         CurrX = Left
         CurrY = Top
     End Sub
 
     Private Sub form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
-        If ok Then
+        If dragging Then
             ' The delta is cursor movement relative to the grab point. Grabbed at x 10 and moved
             ' to 15, the window shifts 5 right.
             DragWindow(e.Button, e.X - CurrX, e.Y - CurrY)
@@ -241,22 +241,22 @@ Public Class Form1
 
     Private Sub button2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button2.MouseDown
 
-        If Not ok Then
+        If Not dragging Then
             CurrX = e.X
             CurrY = e.Y
         End If
-        ok = True
+        dragging = True
 
     End Sub
 
     Private Sub button2_Mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button2.MouseUp
-        ok = False
+        dragging = False
         CurrX = Left
         CurrY = Top
     End Sub
 
     Private Sub button2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button2.MouseMove
-        If ok Then
+        If dragging Then
             DragWindow(e.Button, e.X - CurrX, e.Y - CurrY)
         End If
 
