@@ -37,7 +37,6 @@ Public Class Form1
         MyBase.New()
         InitializeComponent()
 
-        If Me.components Is Nothing Then Me.components = New System.ComponentModel.Container()
         ctxtMenu = New ContextMenu()
         aboutMenuItem = New MenuItem()
         exitMenuItem = New MenuItem()
